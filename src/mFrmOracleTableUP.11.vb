@@ -640,6 +640,14 @@ Partial Class mFrmOracleTableUP
     End Function
 
     '' <summary>
+    '' レジマスタポイント倍数関連項目と、その追加処理
+    '' </summary>
+    Private Iterator Function レジマスタポイント倍数関連リスト() As IEnumerable(Of ColumnAndAlterFunc)
+        Yield New ColumnAndAlterFunc() With {.ColumnName = "PBAISU", .AlterFunc = AddressOf FncREGMF_PBAISU_Alter}
+        Yield New ColumnAndAlterFunc() With {.ColumnName = "PBAISUKIN", .AlterFunc = AddressOf FncREGMF_PBAISUKIN_Alter}
+    End Function
+
+    '' <summary>
     '' レジMF ポイント倍数金額対象項目追加処理
     '' </summary>
     Private Function FncREGMF_PBAISUKIN_Alter(columnName As String) As Boolean

@@ -34,7 +34,7 @@ Partial Public Class mFrmOracleTableUP
     ''' <summary>
     ''' Item1 is the bare column name and repeats the first word of the Item2 definition.
     ''' </summary>
-    Private Iterator Function TMIHON_T_TABLE_ADD_LOOP() As IEnumerable(Of Tuple(Of String, String))
+    Private Iterator Function 受注TR_QF関連リスト() As IEnumerable(Of Tuple(Of String, String))
 
         yield  nEW tUPLE(Of String, String)(
             "IRISUU",
@@ -59,7 +59,7 @@ Partial Public Class mFrmOracleTableUP
 
     End Function
 
-    Private Iterator Function SIRESEQ_ADD_LOOP() As IEnumerable(Of Tuple(Of String, String))
+    Private Iterator Function 受注TR_QF関連リスト2() As IEnumerable(Of Tuple(Of String, String))
 
         Yield New Tuple(Of String, String)(
             "SIDENP",
@@ -76,7 +76,7 @@ Partial Public Class mFrmOracleTableUP
     End Function
 
 
-    Private Iterator Function YMESIHEAD_ADD_LOOP() As IEnumerable(Of Tuple(Of String, String))
+    Private Iterator Function 受注TR_QF関連リスト3() As IEnumerable(Of Tuple(Of String, String))
         Yield New Tuple(Of String, String)("JYTANTO",        "JYTANTO               NUMBER(13,0) DEFAULT 0")
         Yield New Tuple(Of String, String)("YSYODENP","YSYODENP             NUMBER(8,0) DEFAULT 0")
         Yield New Tuple(Of String, String)("HAKOSUU",        "HAKOSUU                   NUMBER(11,2)")
@@ -84,7 +84,7 @@ Partial Public Class mFrmOracleTableUP
         Yield New Tuple(Of String, String)("OPEN1",          "OPEN1                    VARCHAR2(10)")
     End Function
 
-    Private Iterator Function LINSHI_JDENPG_TABLE_ADD_LOOP() As IEnumerable(Of Tuple(Of String, String))
+    Private Iterator Function 売上明細TR_QF関連リスト() As IEnumerable(Of Tuple(Of String, String))
 
         Yield New Tuple(Of String, String)("IRISUU",
             "IRISUU                   NUMBER(11,2)")
@@ -104,7 +104,7 @@ Partial Public Class mFrmOracleTableUP
     ''' <summary>
     ''' Name and definition pairs; the text columns without DEFAULT start as NULL in existing rows.
     ''' </summary>
-    Private Iterator Function NIHUD1_COLUMN_ADD_LOOP() As IEnumerable(Of Tuple(Of String, String))
+    Private Iterator Function JUTZT追加項目() As IEnumerable(Of Tuple(Of String, String))
 
         ' A single space is used as the default because Oracle treats an empty VARCHAR2 as NULL.
         Yield New Tuple(Of String, String)(
@@ -153,10 +153,10 @@ Partial Public Class mFrmOracleTableUP
 
     End Function
         ''' <summary>
-        ''' Holds only the full definition string, so the column name has to be read from its first
-        ''' word.
+        ''' This part holds the full definition string, so the column name has to be read from its
+        ''' first word.
         ''' </summary>
-        Private Class ColumnAndAlterFunc
+        Partial Public Class ColumnAndAlterFunc
         Public ADD_COLUMN As String
     End Class
 

@@ -2,8 +2,8 @@ Partial Class mFrmOracleTableUP
     Inherits System.Windows.Forms.Form
 #Region "Windows フォーム デザイナーで生成されたコード "
 
-    Friend WithEvents CntFP As cntFkeyPanel.cntFkeyPanel
-    Friend WithEvents CntHP As cntHaedPanel.cntHeadPanel
+    Friend WithEvents CntFP As cntFkeyPanel86.cntFkeyPanel86
+    Friend WithEvents CntHP As cntHaedPanel86.cntHeadPanel86
     Friend WithEvents lbl処理区分 As System.Windows.Forms.Label
     Friend WithEvents lbl01 As System.Windows.Forms.Label
     Friend WithEvents lblKMF_ZENPOINT As System.Windows.Forms.Label

@@ -6,8 +6,8 @@ Partial Class mFrmOracleTableUP
     'コード エディターを使って変更しないでください。
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.CntFP = New cntFkeyPanel.cntFkeyPanel()
-        Me.CntHP = New cntHaedPanel.cntHeadPanel()
+        Me.CntFP = New cntFkeyPanel86.cntFkeyPanel86()
+        Me.CntHP = New cntHaedPanel86.cntHeadPanel86()
         Me.lbl処理区分 = New System.Windows.Forms.Label()
         Me.lbl01 = New System.Windows.Forms.Label()
         Me.lblKMF_ZENPOINT = New System.Windows.Forms.Label()
