@@ -560,7 +560,7 @@ Partial Public Class mFrmOracleTableUP
 
                 Using reader As System.Data.Common.DbDataReader = .ExecuteReader()
                     If reader.Read Then
-                        Return reader("LENG")
+                        Return CInt(reader("LENG"))
                     End If
                 End Using
             End With
