@@ -107,12 +107,20 @@ Public Module Desk
     End Function
 
     ''' <summary>Calls one of the form's own members.</summary>
+    Public Function LabelText(form As Form, name As String) As String
+        Return form.Controls.Find(name, True).Single().Text
+    End Function
+
     Public Function CallForm(form As mFrmOracleTableUP, name As String, ParamArray args() As Object) As Object
         Return GetType(mFrmOracleTableUP).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(form, args)
     End Function
 
-    Public Function StatusLabels(form As Form) As List(Of Label)
-        Return form.Controls.OfType(Of Label)().Where(Function(l) {"Pass", "ＯＫ", "ＮＧ", "Work", "Working", "Creating", "Inserting"}.Contains(l.Text)).ToList()
+    Public Function StatusLabels(parent As Control) As List(Of Label)
+        Dim labels = parent.Controls.OfType(Of Label)().ToList()
+        For Each panel In parent.Controls.OfType(Of Panel)()
+            labels.AddRange(StatusLabels(panel))
+        Next
+        Return labels.Where(Function(l) {"Pass", "ＯＫ", "ＮＧ", "Work", "Working", "Creating", "Inserting"}.Contains(l.Text)).ToList()
     End Function
 
     Public Function LogLines() As String()

@@ -37,3 +37,119 @@ Public Class UpgradeRunTests
         form.Close()
     End Sub
 End Class
+
+Public Class UpgradeRunBranchTests
+
+    Public Sub New()
+        ResetAll()
+    End Sub
+
+    <Fact>
+    Public Sub F12No_ChangesNothing()
+        Dim tables = Query("SELECT COUNT(*) FROM USER_TABLES")
+        Dim form = Open()
+        Using script As New DialogScript(DialogScript.Message("No"))
+            Press(form, Keys.F12)
+            Assert.True(script.Done)
+        End Using
+        Assert.Equal(tables, Query("SELECT COUNT(*) FROM USER_TABLES"))
+        Assert.Empty(StatusLabels(form))
+        Assert.Empty(LogLines())
+    End Sub
+
+    <Fact>
+    Public Sub RunCheckOff_F12RunsAtOnce()
+        SetSetting("Xml実行チェック", "False")
+        Dim form = Open()
+        Using script As New DialogScript()
+            Press(form, Keys.F12)
+            Assert.Empty(DialogScript.Messages)
+        End Using
+        Assert.Equal("ＯＫ", form.lblKMF_ZENPOINT.Text)
+        Assert.EndsWith("セルフメディケーションを新規作成しました。", LogLines().Last())
+    End Sub
+
+    <Fact>
+    Public Sub StartedWithAnArgument_RunsTheChainUnattendedAndCloses()
+        Dim start As New ProcessStartInfo("mono", "OracleTableUP.exe go") With {.WorkingDirectory = Folder, .UseShellExecute = False}
+        start.EnvironmentVariables("MONO_IOMAP") = "all"
+        Using program = Process.Start(start)
+            Assert.True(program.WaitForExit(300000), "the program did not close")
+        End Using
+        Assert.EndsWith("セルフメディケーションを新規作成しました。", LogLines().Last())
+        Assert.Empty(LogLines().Where(Function(l) l.Contains(" , ERR , ") OrElse l.Contains("失敗")))
+        Assert.Equal(1D, Query("SELECT COUNT(*) FROM USER_TABLES WHERE TABLE_NAME = 'HOLDTZT'"))
+    End Sub
+
+    <Fact>
+    Public Sub AFailingStep_ShowsNG_LogsWhy_AndEndsTheChain()
+        Query("DROP TABLE KMF")
+        Dim form = Open()
+        Using script As New DialogScript(DialogScript.Message("Yes"))
+            Press(form, Keys.F12)
+        End Using
+        Assert.Equal("ＮＧ", form.lblKMF_ZENPOINT.Text)
+        Assert.Contains(LogLines(), Function(l) l.Contains(" , ERR , ALTER TABLE KMF"))
+        Assert.EndsWith("顧客ＭＦ　前回ポイント　追加に失敗しました。", LogLines().Last())
+        Assert.Equal({"ＮＧ"}, StatusLabels(form).Select(Function(l) l.Text))
+    End Sub
+End Class
+
+''' <summary>The rules that the steps share, called on the main window as the steps call them.</summary>
+Public Class StepRuleTests
+
+    Private ReadOnly form As mFrmOracleTableUP
+
+    Public Sub New()
+        ResetAll()
+        form = Open()
+    End Sub
+
+    <Fact>
+    Public Sub AStep_ShowsOK_ThenPass_AndNGWhenItsTableIsMissing()
+        Assert.True(CallForm(form, "Fnc営業日_営業時間"))
+        Assert.Equal("ＯＫ", LabelText(form, "lblEigyou_Time"))
+        Assert.True(CallForm(form, "Fnc営業日_営業時間"))
+        Assert.Equal("Pass", LabelText(form, "lblEigyou_Time"))
+        Query("DROP TABLE EIGYO")
+        Assert.False(CallForm(form, "Fnc営業日_営業時間"))
+        Assert.Equal("ＮＧ", LabelText(form, "lblEigyou_Time"))
+    End Sub
+
+    <Fact>
+    Public Sub TableCheck_FlagsMissingColumns_AndTableUpAddsOnlyThose()
+        Query("ALTER TABLE EIGYO ADD (POINT_BAI NUMBER(4,0))")
+        TableUpData(1) = New UpData With {.strTable = "EIGYO", .strCULUNM = "EIGYOU_TIME", .strteigi = "NUMBER(3,0)"}
+        TableUpData(2) = New UpData With {.strTable = "EIGYO", .strCULUNM = "POINT_BAI", .strteigi = "NUMBER(4,0)"}
+        Assert.False(CallForm(form, "FncTable_Check", 2))
+        Assert.Equal({0, 1}, {TableUpData(1).intFlag, TableUpData(2).intFlag})
+        Assert.True(CallForm(form, "FncTABLE_UP", 2))
+        Assert.True(CallForm(form, "FncTable_Check", 2))
+
+        TableUpData(1) = New UpData With {.strTable = "EIGYO", .strCULUNM = "BAD", .strteigi = "NOTATYPE(1)"}
+        Assert.False(CallForm(form, "FncTable_Check", 1))
+        Assert.False(CallForm(form, "FncTABLE_UP", 1))
+        Assert.Contains(LogLines(), Function(l) l.Contains(" , ERR , ALTER TABLE EIGYO  ADD  ( BAD NOTATYPE(1))"))
+    End Sub
+
+    <Fact>
+    Public Sub DictionaryChecks_TellWhatIsThere()
+        Assert.True(form.Check("KMF", "KANA"))
+        Assert.False(form.Check("KMF", "NOSUCHCOLUMN"))
+        Assert.True(form.CheckTable("TOKNM"))
+        Assert.False(form.CheckTable("NOSUCHTABLE"))
+        Assert.False(form.CheckSequence("KYATYUSEQ_999"))
+        Query("CREATE SEQUENCE KYATYUSEQ_999")
+        Assert.True(form.CheckSequence("KYATYUSEQ_999"))
+    End Sub
+
+    <Fact>
+    Public Sub Lengths_OfCharacterAndNumberColumns_NothingWhenThereIsNone()
+        Assert.Equal(30, form.GetCharLength("KMF", "KANA"))
+        Assert.Equal(0, form.GetCharLength("KMF", "CD"))
+        Assert.Null(form.GetCharLength("KMF", "NOSUCHCOLUMN"))
+        Assert.Equal(2, form.GetNumberLength("TOKNM", "CD"))
+        Assert.Null(form.GetNumberLength("TOKNM", "NM"))
+        Assert.Null(form.GetNumberLength("TOKNM", "NOSUCHCOLUMN"))
+    End Sub
+End Class
