@@ -3,7 +3,7 @@
 # there is no display), and runs the tests with the xunit console runner under Mono.
 set -euo pipefail
 root=$(cd "$(dirname "$0")/.." && pwd)
-dotnet build "$root/tests/OracleTableUP.Tests/OracleTableUP.Tests.vbproj" -nologo -v q
+dotnet build "$root/tests/OracleTableUP.Tests/OracleTableUP.Tests.vbproj" -nologo -v q -clp:ErrorsOnly
 "$root/stubs/db/mate-db.sh" start
 if [ -z "${DISPLAY:-}" ]; then
   Xvfb :97 -screen 0 1280x1024x24 >/dev/null 2>&1 &

@@ -166,7 +166,7 @@ Public Class DialogScript
 
     Private Sub Tick(sender As Object, e As EventArgs)
         Dim forms = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).Reverse().ToList()
-        If mSteps.Count > 0 AndAlso forms.Count > 0 AndAlso mSteps.Peek()(forms(0)) Then mSteps.Dequeue()
+        If mSteps.Count > 0 AndAlso forms.Any(Function(f) mSteps.Peek()(f)) Then mSteps.Dequeue()
         If Date.Now > mStarted.AddSeconds(60) Then
             ' A dialog that nothing answers would hang the test: close it, and Done stays False.
             If forms.Count > 0 AndAlso forms(0).Modal Then forms(0).DialogResult = DialogResult.Cancel
