@@ -133,6 +133,16 @@ Public Class StepRuleTests
     End Sub
 
     <Fact>
+    Public Sub OrderSalesTableWithoutREGNO_GetsItIntoItsPrimaryKey()
+        Query("CREATE TABLE JUTZT (KAISYA NUMBER(3,0) NOT NULL, S_DATE NUMBER(8,0) NOT NULL, TENPO NUMBER(5,0) NOT NULL, SEQ NUMBER(8,0) NOT NULL, KUBN NUMBER(2,0) NOT NULL, GYO NUMBER(4,0) NOT NULL, BGYO NUMBER(3,0) NOT NULL, CONSTRAINT PK_JUTZT PRIMARY KEY (KAISYA, S_DATE, TENPO, SEQ, KUBN, GYO, BGYO))")
+        Assert.True(CallForm(form, "Fnc受注売上共通作成"))
+        Assert.Equal("ＯＫ", LabelText(form, "lblJUTZT"))
+        Query("INSERT INTO JUTZT (KAISYA, S_DATE, TENPO, REGNO, SEQ, KUBN, GYO, BGYO) VALUES (1, 20260101, 1, 1, 1, 1, 1, 1)")
+        Query("INSERT INTO JUTZT (KAISYA, S_DATE, TENPO, REGNO, SEQ, KUBN, GYO, BGYO) VALUES (1, 20260101, 1, 2, 1, 1, 1, 1)")
+        Assert.Equal(2D, Query("SELECT COUNT(*) FROM JUTZT"))
+    End Sub
+
+    <Fact>
     Public Sub DictionaryChecks_TellWhatIsThere()
         Assert.True(form.Check("KMF", "KANA"))
         Assert.False(form.Check("KMF", "NOSUCHCOLUMN"))
