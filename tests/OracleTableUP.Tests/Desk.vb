@@ -1,5 +1,4 @@
 Imports System.Reflection
-Imports System.Xml.Linq
 Imports Oracle.DataAccess.Client
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
