@@ -447,14 +447,14 @@ Namespace Oracle.DataAccess.Client
 
             m = Regex.Match(sql, "^\s*INSERT\s+ALL\s+(.*?)\s*SELECT\s+\*\s+FROM\s+DUAL\s*$", Opts)
             If m.Success Then
-                Return MergeInserts(m.Groups(1).Value)
+                Return SplitInsertAll(m.Groups(1).Value)
             End If
 
             Return New List(Of String) From {sql}
         End Function
 
         ''' <summary>Each INTO ... VALUES (...) of an INSERT ALL as an INSERT of its own.</summary>
-        Private Function MergeInserts(body As String) As List(Of String)
+        Private Function SplitInsertAll(body As String) As List(Of String)
             Dim result As New List(Of String)
             Dim current As New StringBuilder()
             For Each t As Match In Regex.Matches(body, "'(?:[^']|'')*'|\bINTO\b|[^'I]+|I", RegexOptions.IgnoreCase)
