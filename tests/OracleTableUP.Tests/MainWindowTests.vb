@@ -72,7 +72,6 @@ Public Class OperatorTests
         Using script As New DialogScript(DialogScript.Choose(3))
             PressShifted(form, Keys.F1)
         End Using
-        SetSetting("XmlCSV_WRITE_PATHLast", "")
         gstrIniCSV_WRITE_PATHLast = "CSV\last.csv"
         Press(form, Keys.F1)
         Assert.True(form.IsDisposed)
