@@ -8,8 +8,8 @@ Namespace cls共通
         Public mintPassWord As Integer
 
         Private ReadOnly mtxtPassWord As New TextBox() With {.Name = "txtPassWord", .PasswordChar = "*"c, .Location = New Point(16, 16), .Width = 200}
-        Private ReadOnly mbtnOK As New Button() With {.Name = "btnOK", .Text = "OK", .Location = New Point(16, 52), .DialogResult = DialogResult.OK}
-        Private ReadOnly mbtnCancel As New Button() With {.Name = "btnCancel", .Text = "キャンセル", .Location = New Point(112, 52), .DialogResult = DialogResult.Cancel}
+        Private ReadOnly mbtnOK As New Button() With {.Name = "btnOK", .Text = "OK", .Location = New Point(16, 52), .Height = 30, .DialogResult = DialogResult.OK}
+        Private ReadOnly mbtnCancel As New Button() With {.Name = "btnCancel", .Text = "キャンセル", .Location = New Point(112, 52), .Height = 30, .DialogResult = DialogResult.Cancel}
 
         Public Sub New()
             Text = "パスワード"

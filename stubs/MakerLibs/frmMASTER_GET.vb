@@ -21,8 +21,8 @@ Namespace frmMASTER_GET
         Public mlngOutCD As Long
 
         Private ReadOnly mlstMaster As New ListBox() With {.Name = "lstMaster", .Dock = DockStyle.Fill}
-        Private ReadOnly mbtnOK As New Button() With {.Name = "btnOK", .Text = "選択", .Dock = DockStyle.Bottom}
-        Private ReadOnly mbtnCancel As New Button() With {.Name = "btnCancel", .Text = "キャンセル", .Dock = DockStyle.Bottom, .DialogResult = DialogResult.Cancel}
+        Private ReadOnly mbtnOK As New Button() With {.Name = "btnOK", .Text = "選択", .Dock = DockStyle.Bottom, .Height = 30}
+        Private ReadOnly mbtnCancel As New Button() With {.Name = "btnCancel", .Text = "キャンセル", .Dock = DockStyle.Bottom, .Height = 30, .DialogResult = DialogResult.Cancel}
         Private ReadOnly mlngCodes As New List(Of Long)
 
         Public Sub New()
