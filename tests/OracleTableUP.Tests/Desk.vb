@@ -105,11 +105,11 @@ Public Module Desk
         Return form.CntFP.Controls.Find("btnF" & number, False).Single().Text.Replace(vbCrLf, " ")
     End Function
 
-    ''' <summary>Calls one of the form's own members.</summary>
     Public Function LabelText(form As Form, name As String) As String
         Return form.Controls.Find(name, True).Single().Text
     End Function
 
+    ''' <summary>Calls one of the form's own members.</summary>
     Public Function CallForm(form As mFrmOracleTableUP, name As String, ParamArray args() As Object) As Object
         Return GetType(mFrmOracleTableUP).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(form, args)
     End Function
