@@ -6,16 +6,17 @@ Partial Public Class mFrmOracleTableUP
 
     ''' <summary>
     ''' Seeds the default POS action rows for the configured company into POSACTION as two groups:
-    ''' MAIN 1 and MAIN 3. Everything goes into one Oracle statement with 195 INTO clauses: 85 rows
-    ''' for MAIN 1 and 110 for MAIN 3, each with a SUB 0 header row. At 16 columns a row, that is
-    ''' 3120 values. The method returns whatever FncSQL_write_Exec returns. Nothing here checks for
+    ''' MAIN 1 and MAIN 3 with 195 INTO clauses: 85 rows for MAIN 1 and 110 for MAIN 3, each with a
+    ''' SUB 0 header row. At 16 columns a row, that is 3120 values, sent as four INSERT ALL
+    ''' statements of at most 999 target columns each. The method stops at the first False from
+    ''' FncSQL_write_Exec and returns the last result it got. Nothing here checks for
     ''' existing rows first, so a repeat run's outcome depends on the table's keys.
     ''' </summary>
     Private Function Fncタッチパネルメンテ_INSERT() As Boolean
 
-        ' The whole statement is built in this one string and sent once. Any row added below must
-        ' stay inside the string between INSERT ALL and the closing SELECT, or it will not be part
-        ' of the statement.
+        ' Each statement is built in this one string and sent before the next begins. Any row added
+        ' below must stay inside the string between an INSERT ALL and its closing SELECT, or it will
+        ' not be part of a statement.
         Dim Sql As String
         Dim blnRtn As Boolean = True
 
@@ -151,6 +152,10 @@ Partial Public Class mFrmOracleTableUP
         Sql = Sql & " VALUES ('" & gintIni会社 & "','1','304','小計端数値引'        ,''        ,'','9.00','0.00','0.00','','0','0','0','0','0','TABLEUP' ) "
         Sql = Sql & " INTO POSACTION  (    KAISYA    ,    MAIN      ,    SUB       ,    NM        ,    NM2       ,    NM3       ,    VALUE1    ,    VALUE2    ,    VALUE3    ,    KANA      ,   SETDATE   ,    HENDATE   ,    KOSDATE   ,    KOSTIME   ,    TNMTNO    ,    PGMID        ) "
         Sql = Sql & " VALUES ('" & gintIni会社 & "','1','305','ﾃﾝﾀﾞｰｸﾘｱ'            ,''        ,'','9.00','0.00','0.00','','0','0','0','0','0','TABLEUP' ) "
+        Sql = Sql & " SELECT * FROM DUAL"
+        blnRtn = FncSQL_write_Exec(Sql)
+        If Not blnRtn Then Return blnRtn
+        Sql = "INSERT ALL "
         Sql = Sql & " INTO POSACTION  (    KAISYA    ,    MAIN      ,    SUB       ,    NM        ,    NM2       ,    NM3       ,    VALUE1    ,    VALUE2    ,    VALUE3    ,    KANA      ,   SETDATE   ,    HENDATE   ,    KOSDATE   ,    KOSTIME   ,    TNMTNO    ,    PGMID        ) "
         ' The 400 block has the same SUB codes and NM values in both groups, except that MAIN 3
         ' also has 412 to 416.
@@ -239,9 +244,13 @@ Partial Public Class mFrmOracleTableUP
         Sql = Sql & " INTO POSACTION  (    KAISYA    ,    MAIN      ,    SUB       ,    NM        ,    NM2       ,    NM3       ,    VALUE1    ,    VALUE2    ,    VALUE3    ,    KANA      ,   SETDATE   ,    HENDATE   ,    KOSDATE   ,    KOSTIME   ,    TNMTNO    ,    PGMID        ) "
         Sql = Sql & " VALUES ('" & gintIni会社 & "','1','9003','ﾕｰｻﾞｰﾒﾝﾃﾅﾝｽ'             ,''        ,'','9.00','0.00','0.00','','0','0','0','0','0','TABLEUP' ) "
         Sql = Sql & " INTO POSACTION  (    KAISYA    ,    MAIN      ,    SUB       ,    NM        ,    NM2       ,    NM3       ,    VALUE1    ,    VALUE2    ,    VALUE3    ,    KANA      ,   SETDATE   ,    HENDATE   ,    KOSDATE   ,    KOSTIME   ,    TNMTNO    ,    PGMID        ) "
-        ' SUB 9999 ends the MAIN 1 group. No SELECT comes between the groups, so both groups are
-        ' still one statement.
+        ' SUB 9999 ends the MAIN 1 group. Its statement is closed and sent here, and the MAIN 3
+        ' group starts a new one.
         Sql = Sql & " VALUES ('" & gintIni会社 & "','1','9999','終了'                    ,''        ,'','0.00','0.00','0.00','','0','0','0','0','0','TABLEUP' ) "
+        Sql = Sql & " SELECT * FROM DUAL"
+        blnRtn = FncSQL_write_Exec(Sql)
+        If Not blnRtn Then Return blnRtn
+        Sql = "INSERT ALL "
 
         ' Start of the MAIN 3 group. The column list is written compactly, but the columns and
         ' their order match the MAIN 1 clauses, so the VALUES follow the same 16-value layout.
@@ -380,6 +389,10 @@ Partial Public Class mFrmOracleTableUP
         Sql = Sql & " VALUES ('" & gintIni会社 & "','3','304','小計端数値引','','','9.00 ','0.00','0.00','','0','0','0','0','0','TABLEUP' ) "
         Sql = Sql & " INTO POSACTION (KAISYA, MAIN, SUB, NM, NM2, NM3, VALUE1, VALUE2, VALUE3, KANA, SETDATE, HENDATE, KOSDATE, KOSTIME, TNMTNO, PGMID) "
         Sql = Sql & " VALUES ('" & gintIni会社 & "','3','305','ﾃﾝﾀﾞｰｸﾘｱ','','','9.00 ','0.00','0.00','','0','0','0','0','0','TABLEUP' ) "
+        Sql = Sql & " SELECT * FROM DUAL"
+        blnRtn = FncSQL_write_Exec(Sql)
+        If Not blnRtn Then Return blnRtn
+        Sql = "INSERT ALL "
         Sql = Sql & " INTO POSACTION (KAISYA, MAIN, SUB, NM, NM2, NM3, VALUE1, VALUE2, VALUE3, KANA, SETDATE, HENDATE, KOSDATE, KOSTIME, TNMTNO, PGMID) "
         Sql = Sql & " VALUES ('" & gintIni会社 & "','3','401','販売員','','','0.00 ','0.00','0.00','','0','0','0','0','0','TABLEUP' ) "
         Sql = Sql & " INTO POSACTION (KAISYA, MAIN, SUB, NM, NM2, NM3, VALUE1, VALUE2, VALUE3, KANA, SETDATE, HENDATE, KOSDATE, KOSTIME, TNMTNO, PGMID) "
@@ -419,7 +432,7 @@ Partial Public Class mFrmOracleTableUP
         Sql = Sql & " INTO POSACTION (KAISYA, MAIN, SUB, NM, NM2, NM3, VALUE1, VALUE2, VALUE3, KANA, SETDATE, HENDATE, KOSDATE, KOSTIME, TNMTNO, PGMID) "
         Sql = Sql & " VALUES ('" & gintIni会社 & "','3','503','両替','','','9.00 ','0.00','0.00','','0','0','0','0','0','TABLEUP' ) "
         Sql = Sql & " INTO POSACTION (KAISYA, MAIN, SUB, NM, NM2, NM3, VALUE1, VALUE2, VALUE3, KANA, SETDATE, HENDATE, KOSDATE, KOSTIME, TNMTNO, PGMID) "
-        Sql = Sql & " VALUES ('" & gintIni会社 & "','3','504','取引種別）','','','9.00 ','0.00','0.00','','0','0','0','0','0','TABLEUP' ) "
+        Sql = Sql & " VALUES ('" & gintIni会社 & "','3','504','取引種別','','','9.00 ','0.00','0.00','','0','0','0','0','0','TABLEUP' ) "
         Sql = Sql & " INTO POSACTION (KAISYA, MAIN, SUB, NM, NM2, NM3, VALUE1, VALUE2, VALUE3, KANA, SETDATE, HENDATE, KOSDATE, KOSTIME, TNMTNO, PGMID) "
         Sql = Sql & " VALUES ('" & gintIni会社 & "','3','505','レジ入金','','','0.00 ','0.00','0.00','','0','0','0','0','0','TABLEUP' ) "
         Sql = Sql & " INTO POSACTION (KAISYA, MAIN, SUB, NM, NM2, NM3, VALUE1, VALUE2, VALUE3, KANA, SETDATE, HENDATE, KOSDATE, KOSTIME, TNMTNO, PGMID) "
@@ -488,9 +501,9 @@ Partial Public Class mFrmOracleTableUP
         ' rows would insert nothing, and one with several rows would repeat every insert.
         Sql = Sql & " SELECT * FROM DUAL"
 
-        ' The entire statement goes to the database in one call. There is no Try block here, so an
-        ' exception from FncSQL_write_Exec reaches the caller. Because Oracle applies the
-        ' statement as a whole, a failure leaves none of these rows behind.
+        ' The last statement goes to the database in one call. There is no Try block here, so an
+        ' exception from FncSQL_write_Exec reaches the caller. Because Oracle applies each
+        ' statement as a whole, a failure leaves none of that statement's rows behind.
         blnRtn = FncSQL_write_Exec(Sql)
 
         ' The result from FncSQL_write_Exec is returned unchanged.
