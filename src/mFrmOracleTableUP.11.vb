@@ -18,6 +18,7 @@ Partial Class mFrmOracleTableUP
             End With
             '　SQL実行
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             'マスタに項目が存在した場合は追加処理を行わない
             lblREGMF.Text = "Pass"
         Catch ex As Exception
@@ -370,6 +371,7 @@ Partial Class mFrmOracleTableUP
                 End With
                 '　SQL実行
                 drdMate = mcmdMate.ExecuteReader
+                drdMate.Close()
                 ' The flag becomes 1 only when the probe does not throw. A table with no rows
                 ' still counts as having the column.
                 TableUpData(ii).intFlag = 1
@@ -437,6 +439,7 @@ Partial Class mFrmOracleTableUP
             End With
             '　SQL実行
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             'マスタに項目が存在した場合は追加処理を行わない
             lblREQODR_BARCODE.Text = "Pass"
         Catch ex As Exception
@@ -478,8 +481,8 @@ Partial Class mFrmOracleTableUP
     Private Function Fnc売上明細_売変フラグ() As Boolean
         Fnc売上明細_売変フラグ = True
         Dim strSql As String = ""
-        ' Only URTZM is probed. Its BAIHENFLAG alone decides Pass for both URTZM and URPRM.
-        strSql = " SELECT BAIHENFLAG FROM URTZM WHERE ROWNUM = 1 "
+        ' URTZM and URPRM are probed together. BAIHENFLAG must exist in both for Pass.
+        strSql = " SELECT A.BAIHENFLAG, B.BAIHENFLAG FROM URTZM A, URPRM B WHERE ROWNUM = 1 "
 
         Try
             With mcmdMate
@@ -522,9 +525,9 @@ Partial Class mFrmOracleTableUP
         strSql = "ALTER TABLE URTZM  ADD   (BAIHENFLAG NUMBER(1,0)  DEFAULT 0 ) " & vbCrLf
         ' URTZM is altered first. URPRM is tried only if that succeeds, and a failure on either
         ' returns False.
-        If FncSQL_write_Exec(strSql) = True Then
+        If Check("URTZM", "BAIHENFLAG") = True OrElse FncSQL_write_Exec(strSql) = True Then
             strSql = "ALTER TABLE URPRM  ADD   (BAIHENFLAG NUMBER(1,0)  DEFAULT 0 ) " & vbCrLf
-            If FncSQL_write_Exec(strSql) = True Then
+            If Check("URPRM", "BAIHENFLAG") = True OrElse FncSQL_write_Exec(strSql) = True Then
                 'OK時パス
             Else
                 Return False
@@ -540,9 +543,9 @@ Partial Class mFrmOracleTableUP
     Private Function Fnc売上明細_バーコード() As Boolean
         Fnc売上明細_バーコード = True
         Dim strSql As String = ""
-        ' Only BARCD1 in URTZM is probed. Its presence alone decides Pass for all four barcode
-        ' columns.
-        strSql = " SELECT BARCD1 FROM URTZM WHERE ROWNUM = 1 "
+        ' BARCD1 and BARCD2 in both URTZM and URPRM are probed together. All four barcode
+        ' columns must exist for Pass.
+        strSql = " SELECT A.BARCD1, A.BARCD2, B.BARCD1, B.BARCD2 FROM URTZM A, URPRM B WHERE ROWNUM = 1 "
 
         Try
             With mcmdMate
@@ -585,13 +588,13 @@ Partial Class mFrmOracleTableUP
         strSql = "ALTER TABLE URTZM  ADD    ( BARCD1 VARCHAR2(18) ) " & vbCrLf
         ' The four columns are added in a fixed order, and the first failure stops the chain,
         ' leaving any remaining columns unadded.
-        If FncSQL_write_Exec(strSql) = True Then
+        If Check("URTZM", "BARCD1") = True OrElse FncSQL_write_Exec(strSql) = True Then
             strSql = "ALTER TABLE URTZM  ADD    ( BARCD2 VARCHAR2(18) ) " & vbCrLf
-            If FncSQL_write_Exec(strSql) = True Then
+            If Check("URTZM", "BARCD2") = True OrElse FncSQL_write_Exec(strSql) = True Then
                 strSql = "ALTER TABLE URPRM  ADD    ( BARCD1 VARCHAR2(18) ) " & vbCrLf
-                If FncSQL_write_Exec(strSql) = True Then
+                If Check("URPRM", "BARCD1") = True OrElse FncSQL_write_Exec(strSql) = True Then
                     strSql = "ALTER TABLE URPRM  ADD    ( BARCD2 VARCHAR2(18) ) " & vbCrLf
-                    If FncSQL_write_Exec(strSql) = True Then
+                    If Check("URPRM", "BARCD2") = True OrElse FncSQL_write_Exec(strSql) = True Then
                         'OK時パス
                     Else
                         Return False
@@ -727,6 +730,7 @@ Partial Class mFrmOracleTableUP
                 End With
                 '　SQL実行
                 drdMate = mcmdMate.ExecuteReader
+                drdMate.Close()
                 TableUpData(ii).intFlag = 1
             Catch ex As Exception
                 TableUpData(ii).intFlag = 0
