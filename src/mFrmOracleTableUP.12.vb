@@ -25,6 +25,7 @@ Partial Public Class mFrmOracleTableUP
                 drdMate = mcmdMate.ExecuteReader()
 
                 TableUpData(intI).intFlag = 1
+                drdMate.Close()
             Catch ex As Exception
                 TableUpData(intI).intFlag = 0
             End Try
@@ -76,6 +77,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader()
+            drdMate.Close()
 
             lblSIFTMR.Text = "Pass"
         Catch ex As Exception
@@ -252,6 +254,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader()
+            drdMate.Close()
 
             lblFOLLOW.Text = "Pass"
         Catch ex As Exception
@@ -623,6 +626,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader()
+            drdMate.Close()
 
             lblYoyakuSeq.Text = "Pass"
 
@@ -638,6 +642,7 @@ Partial Public Class mFrmOracleTableUP
 
             Else
                 lblYoyakuSeq.Text = "ＮＧ"
+                mtrnOracle.Rollback()
                 FncYoyaku_SEQ = False
             End If
         End Try
@@ -675,6 +680,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader()
+            drdMate.Close()
 
             lblRYOKOU.Text = "Pass"
         Catch ex As Exception
