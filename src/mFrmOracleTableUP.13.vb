@@ -34,6 +34,7 @@ Partial Public Class mFrmOracleTableUP
             ' ROWNUM = 1 caps the probe at one row. An empty table still answers without error and
             ' counts as present; only an exception sends control into the create branch.
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lblTEHAI.Text = "Pass"
         Catch ex As Exception
             ' Any exception from the probe leads to a CREATE attempt, not just a missing table. If
@@ -141,6 +142,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lblANNAI.Text = "Pass"
         Catch ex As Exception
             lblANNAI.Text = "Working"
@@ -228,6 +230,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lblTENJYO.Text = "Pass"
         Catch ex As Exception
             lblTENJYO.Text = "Working"
@@ -307,6 +310,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lblRYOURI.Text = "Pass"
         Catch ex As Exception
             lblRYOURI.Text = "Working"
@@ -389,6 +393,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lblHOTEL.Text = "Pass"
         Catch ex As Exception
             lblHOTEL.Text = "Working"
@@ -468,6 +473,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lblBUS.Text = "Pass"
         Catch ex As Exception
             lblBUS.Text = "Working"
@@ -545,6 +551,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lblYOYAMAIN.Text = "Pass"
         Catch ex As Exception
             lblYOYAMAIN.Text = "Working"
@@ -668,6 +675,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lblYOYASUB.Text = "Pass"
         Catch ex As Exception
             lblYOYASUB.Text = "Working"
