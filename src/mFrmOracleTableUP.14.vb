@@ -23,6 +23,7 @@ Partial Public Class mFrmOracleTableUP
             ' the table exists but the probe failed for another reason, the create fails and the
             ' label shows "ＮＧ".
             drdMate = mcmdMate.ExecuteReader()
+            drdMate.Close()
             '最新の時
             lblYKAIMAIN.Text = "Pass"
         Catch ex As Exception
@@ -254,6 +255,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader()
+            drdMate.Close()
             '最新の時
             lblYKAISUB.Text = "Pass"
         Catch ex As Exception
@@ -553,6 +555,7 @@ Partial Public Class mFrmOracleTableUP
                     .Connection = mcnnMate
                 End With
                 drdMate = mcmdMate.ExecuteReader()
+                drdMate.Close()
                 ' A successful reader means the column exists, even on an empty table.
                 TableUpData(ii).intFlag = 1
             Catch ex As Exception
