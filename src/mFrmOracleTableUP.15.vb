@@ -187,6 +187,7 @@ Partial Public Class mFrmOracleTableUP
                     .Connection = mcnnMate
                 End With
                 drdMate = mcmdMate.ExecuteReader()
+                drdMate.Close()
                 TableUpData(ii).intFlag = 1
             Catch ex As Exception
                 TableUpData(ii).intFlag = 0
@@ -428,6 +429,7 @@ Partial Public Class mFrmOracleTableUP
                     .Connection = mcnnMate
                 End With
                 drdMate = mcmdMate.ExecuteReader()
+                drdMate.Close()
                 TableUpData(ii).intFlag = 1
             Catch ex As Exception
                 TableUpData(ii).intFlag = 0
@@ -492,6 +494,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader()
+            drdMate.Close()
             lblYSYO_M.Text = "Pass"
         Catch ex As Exception
             ' Refresh repaints at once, so "Working" stays visible while the CREATE runs within
