@@ -557,9 +557,10 @@ Partial Public Class mFrmOracleTableUP
         '--------------------------------------------
         '  移動明細履歴(IDOPR)
         '
+        Status = "Pass"
         If found Then
-            ' Status is not reset after the IDOTZ block. An ＯＫ from IDOTZ therefore carries into
-            ' this block, and the IDOPR log line is written even when IDOPR needed no new column.
+            ' Status is reset after the IDOTZ block, so the IDOPR log line is written only when
+            ' IDOPR needed a new column.
             ' If IDOTZ failed, found is already False and none of the IDOPR steps run.
             If Check("IDOPR", "BUDUMI_PKIN") Then
             Else
@@ -641,9 +642,11 @@ Partial Public Class mFrmOracleTableUP
         If Status = "ＯＫ" Then
             gobjCommDB.psbログ出力(gstrPGMID & " , 移動明細履歴  歩積対応項目　追加OK")
         End If
-        ' This overwrites the IDOTZ result on the same label, so the screen shows only the
-        ' combined outcome of both tables.
-        lblIDOB.Text = Status
+        ' The IDOTZ result stays on the same label unless IDOPR added a column or failed, so the
+        ' screen shows the combined outcome of both tables.
+        If Status <> "Pass" Then
+            lblIDOB.Text = Status
+        End If
         lblIDOB.Refresh()
 
         Return found
@@ -762,6 +765,7 @@ Partial Public Class mFrmOracleTableUP
             ' Any exception from this probe leads to the CREATE TABLE attempt in the Catch, not
             ' only a missing table.
             drdMate = mcmdMate.ExecuteReader()
+            drdMate.Close()
             ' Reaching this line means the SELECT ran, so the table is left as it is and rtn stays
             ' True.
             lblIRKMF.Text = "Pass"
