@@ -176,13 +176,14 @@ Partial Public Class mFrmOracleTableUP
             gobjCommDB.psbログ出力(gstrPGMID + " , 商品マスタ  歩積対応項目　追加OK")
         End If
 
-        ' lblSYOHNB is shared by the SYOHN, SYOHNPR and SSYOHN sections. After the call it shows
-        ' only what the last section that ran left in strMSG.
+        ' lblSYOHNB is shared by the SYOHN, SYOHNPR and SSYOHN sections. A later section that
+        ' found nothing to add leaves the earlier result on it.
         lblSYOHNB.Text = strMSG
         lblSYOHNB.Refresh()
 
 
         '--------SYOHNPR--------
+        strMSG = "Pass"
 
         If Fnc商品マスタ歩積 = True Then
             If Check("SYOHNPR", "BUDUMI_P") = False Then
@@ -335,12 +336,15 @@ Partial Public Class mFrmOracleTableUP
             gobjCommDB.psbログ出力(gstrPGMID + " , 商品マスタ履歴  歩積対応項目　追加OK")
         End If
 
-        lblSYOHNB.Text = strMSG
+        If strMSG <> "Pass" Then
+            lblSYOHNB.Text = strMSG
+        End If
         lblSYOHNB.Refresh()
 
 
 
         '--------SSYOHN--------
+        strMSG = "Pass"
 
         If Fnc商品マスタ歩積 = True Then
             If Check("SSYOHN", "BUDUMI_P") = False Then
@@ -493,7 +497,9 @@ Partial Public Class mFrmOracleTableUP
             gobjCommDB.psbログ出力(gstrPGMID + " , 商品マスタ送信  歩積対応項目　追加OK")
         End If
 
-        lblSYOHNB.Text = strMSG
+        If strMSG <> "Pass" Then
+            lblSYOHNB.Text = strMSG
+        End If
         lblSYOHNB.Refresh()
 
     End Function
@@ -611,6 +617,7 @@ Partial Public Class mFrmOracleTableUP
 
 
         '--------SBUMON--------
+        strMSG = "Pass"
 
         If Fnc部門マスタ歩積 = True Then
             If Check("SBUMON", "BUDUMI_P") = False Then
@@ -640,7 +647,9 @@ Partial Public Class mFrmOracleTableUP
             gobjCommDB.psbログ出力(gstrPGMID + " , 部門マスタ送信  歩積対応項目　追加OK")
         End If
 
-        lblBUMONB.Text = strMSG
+        If strMSG <> "Pass" Then
+            lblBUMONB.Text = strMSG
+        End If
         lblBUMONB.Refresh()
 
     End Function
@@ -710,6 +719,7 @@ Partial Public Class mFrmOracleTableUP
 
             'SELECTの実行
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
 
             lblZAIRI.Text = "Pass"
 
@@ -750,6 +760,7 @@ Partial Public Class mFrmOracleTableUP
 
             'SELECTの実行
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
 
             lblZAIRI.Text = "Pass"
 
@@ -883,6 +894,7 @@ Partial Public Class mFrmOracleTableUP
 
             'SELECTの実行
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
 
             lblBUDUMIH.Text = "Pass"
 
@@ -898,14 +910,13 @@ Partial Public Class mFrmOracleTableUP
                 ' function returns False.
                 If FncBUDUMIH_SEQ_Create() = True Then
                     gobjCommDB.psbログ出力(gstrPGMID + " , 歩積変更テーブルシーケンス　新規作成OK")
+                    lblBUDUMIH.Text = "ＯＫ"
+                    gobjCommDB.psbログ出力(gstrPGMID + " , 歩積変更テーブル　新規作成OK")
                 Else
                     lblBUDUMIH.Text = "ＮＧ"
 
                     Fnc歩積変更 = False
                 End If
-
-                lblBUDUMIH.Text = "ＯＫ"
-                gobjCommDB.psbログ出力(gstrPGMID + " , 歩積変更テーブル　新規作成OK")
 
             Else
 
@@ -1106,6 +1117,7 @@ Partial Public Class mFrmOracleTableUP
 
             'SELECTの実行
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
 
             lbl顧客ポイントし失効履歴.Text = "Pass"
 
