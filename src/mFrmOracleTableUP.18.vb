@@ -134,6 +134,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader()
+            drdMate.Close()
 
             lbl移動指示.Text = "Pass"
         Catch ex As Exception
@@ -215,6 +216,7 @@ Partial Public Class mFrmOracleTableUP
                     .Connection = mcnnMate
                 End With
                 drdMate = mcmdMate.ExecuteReader()
+                drdMate.Close()
                 TableUpData(i).intFlag = 1
             Catch ex As Exception
                 TableUpData(i).intFlag = 0
@@ -302,6 +304,7 @@ Partial Public Class mFrmOracleTableUP
                     .Connection = mcnnMate
                 End With
                 drdMate = mcmdMate.ExecuteReader()
+                drdMate.Close()
                 TableUpData(i).intFlag = 1
             Catch ex As Exception
                 TableUpData(i).intFlag = 0
@@ -436,6 +439,7 @@ Partial Public Class mFrmOracleTableUP
                     .Connection = mcnnMate
                 End With
                 drdMate = mcmdMate.ExecuteReader()
+                drdMate.Close()
                 TableUpData(i).intFlag = 1
             Catch ex As Exception
                 TableUpData(i).intFlag = 0
