@@ -165,6 +165,7 @@ Partial Public Class mFrmOracleTableUP
             End With
             drdMate = mcmdMate.ExecuteReader
             lblCRSSMALL_REQ.Text = "Pass"
+            drdMate.Close()
         Catch ex As Exception
             lblCRSSMALL_REQ.Text = "Working"
             lblCRSSMALL_REQ.Refresh()
@@ -278,7 +279,7 @@ Partial Public Class mFrmOracleTableUP
         End Try
 
         lblHacyu_CLASS.Refresh()
-        ' drdMate is closed only on this path. The other probes that open it leave it as it is.
+        ' drdMate is closed here. The other probes that open it close it once they succeed.
         If drdMate Is Nothing = False Then
             drdMate.Close()
         End If
@@ -353,6 +354,7 @@ Partial Public Class mFrmOracleTableUP
             End With
             drdMate = mcmdMate.ExecuteReader
             lblKAIIN.Text = "Pass"
+            drdMate.Close()
         Catch ex As Exception
             lblKAIIN.Text = "Working"
             lblKAIIN.Refresh()
