@@ -63,6 +63,7 @@ Partial Public Class mFrmOracleTableUP
 
             '商品カタログ　存在チェック
             drdMate = mcmdMate.ExecuteReader()
+            drdMate.Close()
 
             lblSyCata.Text = "Pass"
 
@@ -496,6 +497,7 @@ Partial Public Class mFrmOracleTableUP
             End With
 
             drdMate = mcmdMate.ExecuteReader()
+            drdMate.Close()
 
             lblCreateBIOINFO.Text = "Pass"
 
@@ -753,6 +755,7 @@ Partial Public Class mFrmOracleTableUP
             End With
 
             drdMate = mcmdMate.ExecuteReader()
+            drdMate.Close()
 
             lblCreate_STNDER.Text = "Pass"
 
@@ -920,6 +923,7 @@ Partial Public Class mFrmOracleTableUP
 
             'ハンディ担当者マスタ　存在チェック
             drdMate = mcmdMate.ExecuteReader()
+            drdMate.Close()
 
             lblHTANTO.Text = "Pass"
 
