@@ -75,6 +75,7 @@ Partial Public Class mFrmOracleTableUP
             ' exception here is the signal to add the column. Any other failure, such as a lost
             ' connection, also lands in the Catch and leads to the ALTER attempt.
             drdMate = mcmdMate.ExecuteReader()
+            drdMate.Close()
 
             '成功したかもしれんけど、存在しているのでＯＫ
             lblSIFTTR_承認担当者.Text = "Pass"
