@@ -499,6 +499,8 @@ Partial Public Class mFrmOracleTableUP
                                                 gobjCommDB.psbログ出力(gstrPGMID & "部門MF クラス(Class)追加に失敗しました")
 
                                             End If
+                                        Else
+                                            gobjCommDB.psbログ出力(gstrPGMID & "SALE関係　追加に失敗しました")
                                         End If
                                     Else
                                         gobjCommDB.psbログ出力(gstrPGMID & "CrossMall SEQ　追加に失敗しました")
@@ -705,9 +707,9 @@ Partial Public Class mFrmOracleTableUP
         lbl前捌.Text = strPass
         lbl前捌.Refresh()
 
-        ' Returns True on every path, whatever the steps logged, so a caller can see a failure
-        ' only in the log and on lbl前捌.
-        Return True
+        ' Returns rtn, which is False once any step has failed, so a caller can see a failure
+        ' as well as the log and lbl前捌.
+        Return rtn
     End Function
     ''' <summary>
     ''' Builds and runs one CREATE TABLE statement for HOLDTZT. Returns False when FncSQL_write_Exec
