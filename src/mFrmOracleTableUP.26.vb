@@ -298,9 +298,9 @@ Partial Public Class mFrmOracleTableUP
 
 
     ''' <summary>
-    ''' Probes for SALE_CD by selecting it from URTZM. Any exception from the probe is taken as a
-    ''' missing column and leads to the ALTERs. ROWNUM = 1 limits the read to one row, and an empty
-    ''' table still succeeds because only the column name has to resolve.
+    ''' Probes for SALE_CD by selecting it from URTZM and URPRM. Any exception from the probe is
+    ''' taken as a missing column and leads to the ALTERs. ROWNUM = 1 limits the read to one row,
+    ''' and an empty table still succeeds because only the column names have to resolve.
     ''' </summary>
     Private Function Fnc売上明細_割引セールコード() As Boolean
 
@@ -308,7 +308,7 @@ Partial Public Class mFrmOracleTableUP
         Dim sql As String
         Dim mySqlEx As Exception
 
-        sql = " SELECT SALE_CD FROM URTZM WHERE ROWNUM = 1 "
+        sql = " SELECT A.SALE_CD, B.SALE_CD FROM URTZM A, URPRM B WHERE ROWNUM = 1 "
         Try
             With mcmdMate
                 .CommandText = sql  '登録削除分の取得
@@ -317,6 +317,7 @@ Partial Public Class mFrmOracleTableUP
 
             ' Opening the reader is enough to prove the column exists; no row is read from it.
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
 
             lblURTZM_SALE_CD.Text = "Pass"
 
@@ -324,8 +325,8 @@ Partial Public Class mFrmOracleTableUP
             lblURTZM_SALE_CD.Text = "Work"
             lblURTZM_SALE_CD.Refresh()
 
-            ' Only URTZM is probed, and URPRM is altered on the same path. The column is therefore
-            ' assumed to exist in URPRM whenever URTZM has it.
+            ' Both URTZM and URPRM are probed, and both are altered on the same path. URTZM is
+            ' skipped there when it already has the column.
             If Fnc売上明細_割引セールコード_Add() = True Then
                 gobjCommDB.psbログ出力(gstrPGMID & " , 売上明細割引セールコード　追加OK")
                 lblURTZM_SALE_CD.Text = "ＯＫ"
@@ -344,8 +345,8 @@ Partial Public Class mFrmOracleTableUP
 
     ''' <summary>
     ''' Adds SALE_CD to URTZM first, then URPRM, stopping at the first failure. Oracle commits each
-    ''' ALTER by itself. If URPRM fails, URTZM keeps its new column, and the probe above will report
-    ''' Pass on the next run.
+    ''' ALTER by itself. If URPRM fails, URTZM keeps its new column, and the next run skips URTZM
+    ''' and retries URPRM.
     ''' </summary>
     Private Function Fnc売上明細_割引セールコード_Add() As Boolean
 
@@ -358,7 +359,7 @@ Partial Public Class mFrmOracleTableUP
                     " ADD " & _
                     " ( SALE_CD　NUMBER(06, 0) " & _
                     ") " & Chr(13) & Chr(10)
-        If FncSQL_write_Exec(sql) = False Then
+        If Check("URTZM", "SALE_CD") = False AndAlso FncSQL_write_Exec(sql) = False Then
             blnRtn = False
             GoTo NextStep
         End If
