@@ -28,12 +28,12 @@ Partial Public Class mFrmOracleTableUP
         '開始
         If gobjCommDB.pfc共通開始() = False Then
             MsgBox("プログラム開始できませんでした。強制終了いたします。")
-            ' Leaves only the Load handler; the settings below are then not read.
-            Exit Sub
+            ' Ends the program at once; the settings below are then not read.
+            End
         End If
         If gobjCommDB.pfcDBOpen() = False Then
             MsgBox("データベースに接続できませんでした。強制終了いたします。")
-            Exit Sub
+            End
         End If
         ' The operator lookup and this form share the one connection opened above.
         gobjTANTO.mcnnMate = gobjCommDB.mcnnMate
@@ -328,6 +328,7 @@ Partial Public Class mFrmOracleTableUP
             End If
 
         End With
+        objfrmMASTER_GET.Dispose()
         objfrmMASTER_GET = Nothing
     End Sub
     Private Sub subTANTO_Get(ByVal blnCheck As Boolean)
@@ -362,6 +363,7 @@ Partial Public Class mFrmOracleTableUP
                         Else
                             MsgBox("パスワードが違います。担当者入力できません")
                             mblnERR_On = True
+                            CntHP.mcntHP_NAME(8) = Format(glngIni担当者, "00000")
                             ' A wrong password reopens the operator lookup instead of keeping the
                             ' previous operator.
                             subHome_Key_Down(0)
@@ -617,6 +619,7 @@ Partial Public Class mFrmOracleTableUP
                 mtrnOracle.Commit()
                 gobjCommDB.psbログ出力(gstrPGMID & " , " & "価格変更TABLEを新規作成しました。")
             Else
+                mtrnOracle.Rollback()
                 lblKAKHN.Text = "ＮＧ"
                 FncKAKHN_TR_Check = False
             End If
