@@ -437,6 +437,7 @@ Partial Public Class mFrmOracleTableUP
             mcmdMate.Connection = mcnnMate
 
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lblCreateSEIGYO.Text = "Pass"
 
         Catch ex
