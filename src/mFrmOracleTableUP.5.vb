@@ -144,6 +144,7 @@ Partial Public Class mFrmOracleTableUP
                 mtrnOracle.Commit()
                 gobjCommDB.psbログ出力(gstrPGMID & " , " & "送信仕入先TABLEを新規作成しました。")
             Else
+                mtrnOracle.Rollback()
                 lblSSIIRE.Text = "ＮＧ"
                 FncSSIIRE_TR_Check = False
             End If
@@ -279,6 +280,7 @@ Partial Public Class mFrmOracleTableUP
                 mtrnOracle.Commit()
                 gobjCommDB.psbログ出力(gstrPGMID & " , " & "送信メーカーTABLEを新規作成しました。")
             Else
+                mtrnOracle.Rollback()
                 lblSMaker.Text = "ＮＧ"
                 FncSMAKER_TR_Check = False
             End If
@@ -418,6 +420,7 @@ Partial Public Class mFrmOracleTableUP
             mcmdMate.Connection = mcnnMate
             drdMate = mcmdMate.ExecuteReader
 
+            drdMate.Close()
         Catch ex As Exception
             FncSyohnOct_Check = False
 
@@ -526,6 +529,7 @@ Partial Public Class mFrmOracleTableUP
             lblSyohnOTC.Text = "ＯＫ"
             gobjCommDB.psbログ出力(gstrPGMID & " , " & "セルフメディケーション NM  追加　ＯＫ")
         Else
+            FncSYOHN_OTC_UpDate = False
 
             lblSyohnOTC.Text = "ＮＧ"
         End If
@@ -583,7 +587,7 @@ Partial Public Class mFrmOracleTableUP
         ' Steps run in this fixed order, and each runs only if the one before succeeded. The first
         ' failure is logged and nothing after it is attempted. The sequence comes first, then 予約基本
         ' before 予約明細, and 予約会計基本 before 予約会計明細.
-        Function処理実行_Go_Yoyaku = True
+        Function処理実行_Go_Yoyaku = False
         If Fnc予約シーケンス_新規() Then
             ' 予約明細シーケンス作成  
             If Fnc予約_旅行会社_新規作成() Then
@@ -597,6 +601,7 @@ Partial Public Class mFrmOracleTableUP
                                             If Fnc予約_予約明細_新規作成() Then
                                                 If Fnc予約_予約会計基本_新規作成() Then
                                                     If Fnc予約_予約会計明細_新規作成() Then
+                                                        Function処理実行_Go_Yoyaku = True
 
                                                     Else
                                                         gobjCommDB.psbログ出力(gstrPGMID & "予約　予約会計明細の作成に失敗しました。")
@@ -655,6 +660,7 @@ Partial Public Class mFrmOracleTableUP
             mcmdMate.CommandText = strSQL
             mcmdMate.Connection = mcnnMate
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lblKMF_ZENPOINT.Text = "Pass"
         Catch ex As Exception
 
@@ -714,6 +720,7 @@ Partial Public Class mFrmOracleTableUP
             mcmdMate.CommandText = strSQL
             mcmdMate.Connection = mcnnMate
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lbl産直_仕入先.Text = "Pass"
 
         Catch ex As Exception
@@ -805,6 +812,7 @@ Partial Public Class mFrmOracleTableUP
             mcmdMate.CommandText = strSQL
             mcmdMate.Connection = mcnnMate
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lbl産直_商品.Text = "Pass"
         Catch ex As Exception
             lbl産直_商品.Text = "Working"
