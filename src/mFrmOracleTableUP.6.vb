@@ -376,11 +376,11 @@ Partial Public Class mFrmOracleTableUP
     ''' 産直　商品発注関係追加
     ''' </summary>
     Private Function Fnc産直_商品発注関係追加() As Boolean
-        ' The result stays True when the column already exists or the add succeeds. Only a failed
+        ' The result stays True when the columns already exist or the add succeeds. Only a failed
         ' add returns False.
         Fnc産直_商品発注関係追加 = True
 
-        Dim w_sqlstring As String = " SELECT HGKUBN FROM SYOHN_H WHERE ROWNUM = 1 "
+        Dim w_sqlstring As String = " SELECT HGKUBN, HCD1, HIRISUU1, HTANI1, HDKIN1, HDKINS1, HCD2, HIRISUU2, HTANI2, HDKIN2, HDKINS2 FROM SYOHN_H WHERE ROWNUM = 1 "
         Try
             With mcmdMate
                 ' mcmdMate is shared by every check, so each one overwrites CommandText and
@@ -388,10 +388,10 @@ Partial Public Class mFrmOracleTableUP
                 .CommandText = w_sqlstring
                 .Connection = mcnnMate
             End With
-            ' This SELECT only checks whether HGKUBN exists. If it runs, every SYOHN_H column is
-            ' treated as present and nothing is altered. Any exception, not only a missing column,
-            ' leads into the add path.
+            ' This SELECT only checks whether every SYOHN_H column exists. If it runs, nothing is
+            ' altered. Any exception, not only a missing column, leads into the add path.
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             ' Pass means the columns were not altered and no log line is written.
             lbl産直_商品発注.Text = "Pass"
         Catch ex As Exception
@@ -399,8 +399,8 @@ Partial Public Class mFrmOracleTableUP
             ' Refresh repaints the label at once. The ALTER statements run on the same thread, so
             ' without it the Working text might not be shown.
             lbl産直_商品発注.Refresh()
-            ' HGKUBN is the first column the create step adds. Once that ALTER succeeds, later
-            ' runs find it and report Pass for the whole group.
+            ' The create step skips columns that already exist, so a run that stopped part way
+            ' is completed here.
             If Fnc産直_商品発注_Create() = True Then
                 lbl産直_商品発注.Text = "ＯＫ"
                 ' The log records only a successful add, not Pass or ＮＧ.
@@ -429,7 +429,7 @@ Partial Public Class mFrmOracleTableUP
                       "    ( " & _
                       "HGKUBN 　NUMBER(01,0) DEFAULT 0" & _
                       "  ) " & vbCrLf
-        If FncSQL_write_Exec(w_sqlstring) = True Then
+        If Check("SYOHN_H", "HGKUBN") OrElse FncSQL_write_Exec(w_sqlstring) = True Then
         Else
             Fnc産直_商品発注_Create = False
             Exit Function
@@ -443,7 +443,7 @@ Partial Public Class mFrmOracleTableUP
                       "    ( " & _
                       "HCD1    　NUMBER(06,0) DEFAULT 0" & _
                       "  ) " & vbCrLf
-        If FncSQL_write_Exec(w_sqlstring) = True Then
+        If Check("SYOHN_H", "HCD1") OrElse FncSQL_write_Exec(w_sqlstring) = True Then
         Else
             Fnc産直_商品発注_Create = False
             Exit Function
@@ -457,7 +457,7 @@ Partial Public Class mFrmOracleTableUP
                       "    ( " & _
                       "HIRISUU1  NUMBER(11,2) DEFAULT 0" & _
                       "  ) " & vbCrLf
-        If FncSQL_write_Exec(w_sqlstring) = True Then
+        If Check("SYOHN_H", "HIRISUU1") OrElse FncSQL_write_Exec(w_sqlstring) = True Then
         Else
             Fnc産直_商品発注_Create = False
             Exit Function
@@ -469,7 +469,7 @@ Partial Public Class mFrmOracleTableUP
                       "    ( " & _
                       "HTANI1   NUMBER(02,0) DEFAULT 0" & _
                       "  ) " & vbCrLf
-        If FncSQL_write_Exec(w_sqlstring) = True Then
+        If Check("SYOHN_H", "HTANI1") OrElse FncSQL_write_Exec(w_sqlstring) = True Then
         Else
             Fnc産直_商品発注_Create = False
             Exit Function
@@ -481,7 +481,7 @@ Partial Public Class mFrmOracleTableUP
                       "    ( " & _
                       "HDKIN1　NUMBER(11,2) DEFAULT 0" & _
                       "  ) " & vbCrLf
-        If FncSQL_write_Exec(w_sqlstring) = True Then
+        If Check("SYOHN_H", "HDKIN1") OrElse FncSQL_write_Exec(w_sqlstring) = True Then
         Else
             Fnc産直_商品発注_Create = False
             Exit Function
@@ -493,7 +493,7 @@ Partial Public Class mFrmOracleTableUP
                       "    ( " & _
                       "HDKINS1　NUMBER(11,2) DEFAULT 0" & _
                       "  ) " & vbCrLf
-        If FncSQL_write_Exec(w_sqlstring) = True Then
+        If Check("SYOHN_H", "HDKINS1") OrElse FncSQL_write_Exec(w_sqlstring) = True Then
         Else
             Fnc産直_商品発注_Create = False
             Exit Function
@@ -505,7 +505,7 @@ Partial Public Class mFrmOracleTableUP
                       "    ( " & _
                       "HCD2    　NUMBER(06,0) DEFAULT 0" & _
                       "  ) " & vbCrLf
-        If FncSQL_write_Exec(w_sqlstring) = True Then
+        If Check("SYOHN_H", "HCD2") OrElse FncSQL_write_Exec(w_sqlstring) = True Then
         Else
             Fnc産直_商品発注_Create = False
             Exit Function
@@ -517,7 +517,7 @@ Partial Public Class mFrmOracleTableUP
                       "    ( " & _
                       "HIRISUU2  NUMBER(11,2) DEFAULT 0" & _
                       "  ) " & vbCrLf
-        If FncSQL_write_Exec(w_sqlstring) = True Then
+        If Check("SYOHN_H", "HIRISUU2") OrElse FncSQL_write_Exec(w_sqlstring) = True Then
         Else
             Fnc産直_商品発注_Create = False
             Exit Function
@@ -529,7 +529,7 @@ Partial Public Class mFrmOracleTableUP
                       "    ( " & _
                       "HTANI2   NUMBER(02,0) DEFAULT 0" & _
                       "  ) " & vbCrLf
-        If FncSQL_write_Exec(w_sqlstring) = True Then
+        If Check("SYOHN_H", "HTANI2") OrElse FncSQL_write_Exec(w_sqlstring) = True Then
         Else
             Fnc産直_商品発注_Create = False
             Exit Function
@@ -541,7 +541,7 @@ Partial Public Class mFrmOracleTableUP
                       "    ( " & _
                       "HDKIN2　NUMBER(11,2) DEFAULT 0" & _
                       "  ) " & vbCrLf
-        If FncSQL_write_Exec(w_sqlstring) = True Then
+        If Check("SYOHN_H", "HDKIN2") OrElse FncSQL_write_Exec(w_sqlstring) = True Then
         Else
             Fnc産直_商品発注_Create = False
             Exit Function
@@ -553,7 +553,7 @@ Partial Public Class mFrmOracleTableUP
                       "    ( " & _
                       "HDKINS2　NUMBER(11,2) DEFAULT 0" & _
                       "  ) " & vbCrLf
-        If FncSQL_write_Exec(w_sqlstring) = True Then
+        If Check("SYOHN_H", "HDKINS2") OrElse FncSQL_write_Exec(w_sqlstring) = True Then
         Else
             Fnc産直_商品発注_Create = False
             Exit Function
@@ -575,6 +575,7 @@ Partial Public Class mFrmOracleTableUP
             ' If SHINMF already exists the SELECT succeeds and the CREATE is skipped. Any other
             ' exception also leads to the CREATE.
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lbl産直_生産者品目.Text = "Pass"
         Catch ex As Exception
             lbl産直_生産者品目.Text = "Working"
@@ -632,18 +633,19 @@ Partial Public Class mFrmOracleTableUP
     ''' 産直　顧客テーブル追加
     ''' </summary>
     Private Function Fnc産直_顧客関係追加() As Boolean
-        ' The result stays True when FBANKCD already exists or both customer tables were altered.
+        ' The result stays True when every column already exists in both tables or both customer
+        ' tables were altered.
         Fnc産直_顧客関係追加 = True
 
-        Dim w_sqlstring As String = " SELECT FBANKCD FROM KMF WHERE ROWNUM = 1 "
+        Dim w_sqlstring As String = " SELECT K.FBANKCD, K.FSTENCD, K.KKUBN, K.FKOZA, K.FNAME, S.FBANKCD, S.FSTENCD, S.KKUBN, S.FKOZA, S.FNAME FROM KMF K, SKMF S WHERE ROWNUM = 1 "
         Try
             With mcmdMate
                 .CommandText = w_sqlstring
                 .Connection = mcnnMate
             End With
-            ' FBANKCD is the first column Create1 adds to KMF. Once it exists the whole customer
-            ' step, SKMF included, reports Pass.
+            ' The customer step reports Pass only when every column exists in both KMF and SKMF.
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lbl産直_顧客.Text = "Pass"
         Catch ex As Exception
             lbl産直_顧客.Text = "Working"
@@ -683,7 +685,7 @@ Partial Public Class mFrmOracleTableUP
                       "FBANKCD　NUMBER(05,0) DEFAULT 0" & _
                       "  ) " & vbCrLf
 
-        If FncSQL_write_Exec(w_sqlstring) = True Then
+        If Check("KMF", "FBANKCD") OrElse FncSQL_write_Exec(w_sqlstring) = True Then
         Else
             Fnc産直_顧客_Create1 = False
             Exit Function
@@ -696,7 +698,7 @@ Partial Public Class mFrmOracleTableUP
                       "FSTENCD　NUMBER(05,0) DEFAULT 0" & _
                       "  ) " & vbCrLf
 
-        If FncSQL_write_Exec(w_sqlstring) = True Then
+        If Check("KMF", "FSTENCD") OrElse FncSQL_write_Exec(w_sqlstring) = True Then
         Else
             Fnc産直_顧客_Create1 = False
             Exit Function
@@ -709,7 +711,7 @@ Partial Public Class mFrmOracleTableUP
                       "KKUBN　NUMBER(01,0) DEFAULT 0" & _
                       "  ) " & vbCrLf
 
-        If FncSQL_write_Exec(w_sqlstring) = True Then
+        If Check("KMF", "KKUBN") OrElse FncSQL_write_Exec(w_sqlstring) = True Then
         Else
             Fnc産直_顧客_Create1 = False
             Exit Function
@@ -723,7 +725,7 @@ Partial Public Class mFrmOracleTableUP
                       "FKOZA　NUMBER(10,0) DEFAULT 0" & _
                       "  ) " & vbCrLf
 
-        If FncSQL_write_Exec(w_sqlstring) = True Then
+        If Check("KMF", "FKOZA") OrElse FncSQL_write_Exec(w_sqlstring) = True Then
         Else
             Fnc産直_顧客_Create1 = False
             Exit Function
@@ -738,7 +740,7 @@ Partial Public Class mFrmOracleTableUP
                       "FNAME　VARCHAR2(30) DEFAULT ' '" & _
                       " ) " & vbCrLf
 
-        If FncSQL_write_Exec(w_sqlstring) = True Then
+        If Check("KMF", "FNAME") OrElse FncSQL_write_Exec(w_sqlstring) = True Then
         Else
             Fnc産直_顧客_Create1 = False
             Exit Function
@@ -761,7 +763,7 @@ Partial Public Class mFrmOracleTableUP
                       "FBANKCD　NUMBER(05,0) DEFAULT 0" & _
                       "  ) " & vbCrLf
 
-        If FncSQL_write_Exec(w_sqlstring) = True Then
+        If Check("SKMF", "FBANKCD") OrElse FncSQL_write_Exec(w_sqlstring) = True Then
         Else
             Fnc産直_顧客_Create2 = False
             Exit Function
@@ -774,7 +776,7 @@ Partial Public Class mFrmOracleTableUP
                       "FSTENCD　NUMBER(05,0) DEFAULT 0" & _
                       "  ) " & vbCrLf
 
-        If FncSQL_write_Exec(w_sqlstring) = True Then
+        If Check("SKMF", "FSTENCD") OrElse FncSQL_write_Exec(w_sqlstring) = True Then
         Else
             Fnc産直_顧客_Create2 = False
             Exit Function
@@ -787,7 +789,7 @@ Partial Public Class mFrmOracleTableUP
                       "KKUBN　NUMBER(01,0) DEFAULT 0" & _
                       "  ) " & vbCrLf
 
-        If FncSQL_write_Exec(w_sqlstring) = True Then
+        If Check("SKMF", "KKUBN") OrElse FncSQL_write_Exec(w_sqlstring) = True Then
         Else
             Fnc産直_顧客_Create2 = False
             Exit Function
@@ -800,7 +802,7 @@ Partial Public Class mFrmOracleTableUP
                       "FKOZA　NUMBER(10,0) DEFAULT 0" & _
                       "  ) " & vbCrLf
 
-        If FncSQL_write_Exec(w_sqlstring) = True Then
+        If Check("SKMF", "FKOZA") OrElse FncSQL_write_Exec(w_sqlstring) = True Then
         Else
             Fnc産直_顧客_Create2 = False
             Exit Function
@@ -813,7 +815,7 @@ Partial Public Class mFrmOracleTableUP
                       "FNAME　VARCHAR2(30) DEFAULT ' '" & _
                       " ) " & vbCrLf
 
-        If FncSQL_write_Exec(w_sqlstring) = True Then
+        If Check("SKMF", "FNAME") OrElse FncSQL_write_Exec(w_sqlstring) = True Then
         Else
             Fnc産直_顧客_Create2 = False
             Exit Function
@@ -933,6 +935,7 @@ END_PROC:
             ' The SELECT only checks whether SENDFLAG exists. Any exception here leads to the
             ' ALTER.
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
 
         Catch ex As Exception
             ' The label shows which table is being altered until END_PROC sets the final text.
@@ -969,6 +972,7 @@ END_PROC:
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
 
         Catch ex As Exception
             lbl明細送信フラグ.Text = "W_URTZT"
@@ -1000,6 +1004,7 @@ END_PROC:
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
 
         Catch ex As Exception
             lbl明細送信フラグ.Text = "W_SITZM"
@@ -1031,6 +1036,7 @@ END_PROC:
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
 
         Catch ex As Exception
             lbl明細送信フラグ.Text = "W_SITZT"
@@ -1062,6 +1068,7 @@ END_PROC:
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
 
         Catch ex As Exception
             lbl明細送信フラグ.Text = "W_IDOTZ"
@@ -1095,6 +1102,7 @@ END_PROC:
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
 
         Catch ex As Exception
             lbl明細送信フラグ.Text = "W_URPRM"
@@ -1126,6 +1134,7 @@ END_PROC:
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
 
         Catch ex As Exception
             lbl明細送信フラグ.Text = "W_URPRT"
@@ -1157,6 +1166,7 @@ END_PROC:
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
 
         Catch ex As Exception
             lbl明細送信フラグ.Text = "W_SIPRM"
@@ -1188,6 +1198,7 @@ END_PROC:
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
 
         Catch ex As Exception
             lbl明細送信フラグ.Text = "W_SIPRT"
@@ -1220,6 +1231,7 @@ END_PROC:
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
 
         Catch ex As Exception
             lbl明細送信フラグ.Text = "W_IDOPR"
