@@ -70,6 +70,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             intPass = intPass + 1
 
         Catch ex As Exception
@@ -100,6 +101,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             intPass = intPass + 1
 
         Catch ex As Exception
@@ -130,6 +132,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lbl売上部門.Text = "Pass"
         Catch ex As Exception
             lbl売上部門.Text = "Work"
@@ -164,6 +167,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lblMaker_OyaCD.Text = "Pass"
 
         Catch ex As Exception
@@ -200,6 +204,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lblSiire_Prnkey.Text = "Pass"
 
         Catch ex As Exception
@@ -236,7 +241,7 @@ Partial Public Class mFrmOracleTableUP
 
         Fnc店舗_財務 = True
         Dim strSQL As String
-        strSQL = " SELECT ZAIMU_CD1 FROM TENPO WHERE ROWNUM = 1 "
+        strSQL = " SELECT ZAIMU_CD1, ZAIMU_CD2, ZAIMU_CD3 FROM TENPO WHERE ROWNUM = 1 "
 
         Try
             With mcmdMate
@@ -244,6 +249,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lblTenpo_ZAIMU.Text = "Pass"
 
         Catch ex As Exception
@@ -271,19 +277,19 @@ Partial Public Class mFrmOracleTableUP
                        " ) " & vbCrLf
 
         ' The three ALTERs run in order and stop at the first failure. Oracle commits each DDL
-        ' statement on its own, so columns already added stay. The caller probes only ZAIMU_CD1,
-        ' so ZAIMU_CD2 and ZAIMU_CD3 are taken as present whenever it exists.
-        If FncSQL_write_Exec(strSQL) Then
+        ' statement on its own, so columns already added stay. A column already present is
+        ' skipped, and the caller probes all three.
+        If Check("TENPO", "ZAIMU_CD1") OrElse FncSQL_write_Exec(strSQL) Then
             strSQL = "ALTER TABLE TENPO ADD " & _
                            " ( ZAIMU_CD2   NUMBER(03,0) DEFAULT 0 " & _
                            " ) " & vbCrLf
 
-            If FncSQL_write_Exec(strSQL) Then
+            If Check("TENPO", "ZAIMU_CD2") OrElse FncSQL_write_Exec(strSQL) Then
                 strSQL = "ALTER TABLE TENPO ADD " & _
                      " ( ZAIMU_CD3   NUMBER(03,0) DEFAULT 0 " & _
                      " ) " & vbCrLf
 
-                If FncSQL_write_Exec(strSQL) Then
+                If Check("TENPO", "ZAIMU_CD3") OrElse FncSQL_write_Exec(strSQL) Then
                 Else
                     FncTenpo_Zaimu_Alter = False
                 End If
@@ -300,7 +306,7 @@ Partial Public Class mFrmOracleTableUP
 
         Fnc担当者_退職日 = True
         Dim strSQL As String
-        strSQL = " SELECT TAISYOKU FROM TANTO WHERE ROWNUM = 1 "
+        strSQL = " SELECT A.TAISYOKU, A.SALARY, B.TAISYOKU, B.SALARY FROM TANTO A, STANTO B WHERE ROWNUM = 1 "
 
         Try
             With mcmdMate
@@ -308,6 +314,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lblTanto_Taisyoku.Text = "Pass"
 
         Catch ex As Exception
@@ -336,23 +343,22 @@ Partial Public Class mFrmOracleTableUP
                        " ) " & vbCrLf
 
         ' Adds TAISYOKU and SALARY to TANTO and then to STANTO, stopping at the first failure.
-        ' Only TANTO.TAISYOKU is probed, so the other three columns are taken as present whenever
-        ' it exists.
-        If FncSQL_write_Exec(strSQL) Then
+        ' A column already present is skipped, and the caller probes all four columns.
+        If Check("TANTO", "TAISYOKU") OrElse FncSQL_write_Exec(strSQL) Then
             strSQL = "ALTER TABLE TANTO ADD " & _
                            " ( SALARY   NUMBER(01,0) DEFAULT 0 " & _
                            " ) " & vbCrLf
 
-            If FncSQL_write_Exec(strSQL) Then
+            If Check("TANTO", "SALARY") OrElse FncSQL_write_Exec(strSQL) Then
                 strSQL = "ALTER TABLE STANTO ADD " & _
                        " ( TAISYOKU   NUMBER(08,0) DEFAULT 0 " & _
                        " ) " & vbCrLf
 
-                If FncSQL_write_Exec(strSQL) Then
+                If Check("STANTO", "TAISYOKU") OrElse FncSQL_write_Exec(strSQL) Then
                     strSQL = "ALTER TABLE STANTO ADD " & _
                            " ( SALARY   NUMBER(01,0) DEFAULT 0 " & _
                            " ) " & vbCrLf
-                    If FncSQL_write_Exec(strSQL) Then
+                    If Check("STANTO", "SALARY") OrElse FncSQL_write_Exec(strSQL) Then
                     Else
                         FncTanto_Taisyoku_Alter = False
                     End If
@@ -372,7 +378,7 @@ Partial Public Class mFrmOracleTableUP
 
         Fnc商品_ﾏｲﾅｽ区分 = True
         Dim strSQL As String
-        strSQL = " SELECT MKUBN FROM SYOHN WHERE ROWNUM = 1 "
+        strSQL = " SELECT A.MKUBN, B.MKUBN, C.MKUBN FROM SYOHN A, SSYOHN B, SYOHNPR C WHERE ROWNUM = 1 "
 
         Try
             With mcmdMate
@@ -380,6 +386,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lblSyohn_Mkubn.Text = "Pass"
 
         Catch ex As Exception
@@ -407,16 +414,16 @@ Partial Public Class mFrmOracleTableUP
                        " ) " & vbCrLf
 
         ' Adds MKUBN to SYOHN, SSYOHN and SYOHNPR in that order, stopping at the first failure.
-        ' Only SYOHN.MKUBN is probed by the caller.
-        If FncSQL_write_Exec(strSQL) Then
+        ' A table that already has MKUBN is skipped, and the caller probes all three tables.
+        If Check("SYOHN", "MKUBN") OrElse FncSQL_write_Exec(strSQL) Then
             strSQL = "ALTER  TABLE  SSYOHN  ADD " & _
                        " ( MKUBN  NUMBER(01,0) DEFAULT 0 " & _
                        " ) " & vbCrLf
-            If FncSQL_write_Exec(strSQL) Then
+            If Check("SSYOHN", "MKUBN") OrElse FncSQL_write_Exec(strSQL) Then
                 strSQL = "ALTER  TABLE SYOHNPR  ADD " & _
                        " ( MKUBN  NUMBER(01,0) DEFAULT 0 " & _
                        " ) " & vbCrLf
-                If FncSQL_write_Exec(strSQL) Then
+                If Check("SYOHNPR", "MKUBN") OrElse FncSQL_write_Exec(strSQL) Then
                 Else
                     FncSyohn_MKubn_Alter = False
                 End If
@@ -433,7 +440,7 @@ Partial Public Class mFrmOracleTableUP
 
         FncIDX003_M2_今週 = True
         Dim strSQL As String
-        strSQL = " SELECT SOSIIRE  FROM IDX003_M2 WHERE ROWNUM = 1 "
+        strSQL = " SELECT SOSIIRE, URI_THIS_URKEI, URI_THIS  FROM IDX003_M2 WHERE ROWNUM = 1 "
 
         Try
             With mcmdMate
@@ -441,6 +448,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lbl結果_IDX003.Text = "Pass"
 
         Catch ex As Exception
@@ -467,18 +475,18 @@ Partial Public Class mFrmOracleTableUP
                        " ( SOSIIRE   NUMBER(06,0) DEFAULT 0 " & _
                        " ) " & vbCrLf
 
-        ' SOSIIRE is the probed column and is added first. URI_THIS_URKEI and URI_THIS are taken
-        ' as present whenever it exists.
-        If FncSQL_write_Exec(strSQL) Then
+        ' SOSIIRE is added first. A column already present is skipped, and the caller probes
+        ' all three columns.
+        If Check("IDX003_M2", "SOSIIRE") OrElse FncSQL_write_Exec(strSQL) Then
             strSQL = "ALTER  TABLE  IDX003_M2  ADD " & _
                            " ( URI_THIS_URKEI  NUMBER(11,0) DEFAULT 0 " & _
                            " ) " & vbCrLf
 
-            If FncSQL_write_Exec(strSQL) Then
+            If Check("IDX003_M2", "URI_THIS_URKEI") OrElse FncSQL_write_Exec(strSQL) Then
                 strSQL = "ALTER  TABLE IDX003_M2  ADD " & _
                            " ( URI_THIS NUMBER(06,0) DEFAULT 0 " & _
                            " ) " & vbCrLf
-                If FncSQL_write_Exec(strSQL) Then
+                If Check("IDX003_M2", "URI_THIS") OrElse FncSQL_write_Exec(strSQL) Then
                 Else
                     FncIDX003_M2_今週_Alter = False
                 End If
@@ -503,6 +511,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lbl結果_IDX004.Text = "Pass"
 
         Catch ex As Exception
@@ -585,7 +594,11 @@ Partial Public Class mFrmOracleTableUP
                 intCDLength = len.Value
             End If
             ' A missing TOKNM.CD or a failed lookup leaves the length at 0, so the widening runs.
-            If intCDLength = 4 Then
+            If intCDLength = 4 AndAlso GetNumberLength("TOKBI", "CD") = 4 AndAlso GetNumberLength("STOKBI", "CD") = 4 _
+                AndAlso GetNumberLength("URTZM", "TOKUBAI") = 4 AndAlso GetNumberLength("URPRM", "TOKUBAI") = 4 _
+                AndAlso GetNumberLength("TRTZM", "TOKUBAI") = 4 _
+                AndAlso GetNumberLength("TOKBI", "UKINS") = F検索 AndAlso GetNumberLength("TOKBI", "DKINS").HasValue _
+                AndAlso GetNumberLength("STOKBI", "UKINS") = F検索 AndAlso GetNumberLength("STOKBI", "DKINS").HasValue Then
                 lblTOKBI_CD4.Text = "Pass"
                 Exit Function
             End If
@@ -612,9 +625,9 @@ Partial Public Class mFrmOracleTableUP
         Fnc特売ＣＤ４税込み_処理 = True
         Dim strSQL As String
 
-        ' The caller checks the length of TOKNM.CD, so this has to stay the first statement. Once
-        ' it succeeds, later runs report Pass and the remaining MODIFY and ADD steps are not tried
-        ' again.
+        ' The caller checks every column changed here, so a run that stops part way is tried
+        ' again from this first statement. A MODIFY to the type a column already has succeeds,
+        ' so the steps already done run again without harm.
         strSQL = " ALTER TABLE TOKNM MODIFY ( CD NUMBER(04,0)) "
 
         If FncSQL_write_Exec(strSQL) Then
@@ -643,12 +656,12 @@ Partial Public Class mFrmOracleTableUP
 
                                 ' F検索 is 11, the precision UKINS gets below (NUMBER(11,2)). Any
                                 ' other length, including 0 when the column is absent, leads to
-                                ' adding UKINS and DKINS.
-                                If intLenginTOKBI <> F検索 Then
+                                ' adding UKINS and DKINS. A missing DKINS is added on its own.
+                                If intLenginTOKBI <> F検索 OrElse Not GetNumberLength("TOKBI", "DKINS").HasValue Then
                                     strSQL = " ALTER TABLE TOKBI ADD ( UKINS   NUMBER(11,2) DEFAULT 0 " & _
                                                                          " ) "
 
-                                    If FncSQL_write_Exec(strSQL) Then
+                                    If intLenginTOKBI = F検索 OrElse FncSQL_write_Exec(strSQL) Then
 
                                         strSQL = " ALTER TABLE TOKBI ADD ( DKINS   NUMBER(09,2) DEFAULT 0 " & _
                                                                                  " ) "
@@ -675,11 +688,11 @@ Partial Public Class mFrmOracleTableUP
                                     intLenginTOKBI = len.Value
                                 End If
 
-                                If intLenginTOKBI <> F検索 Then
+                                If intLenginTOKBI <> F検索 OrElse Not GetNumberLength("STOKBI", "DKINS").HasValue Then
                                     strSQL = " ALTER TABLE STOKBI ADD ( UKINS   NUMBER(11,2) DEFAULT 0 " & _
                                                                          " ) "
 
-                                    If FncSQL_write_Exec(strSQL) Then
+                                    If intLenginTOKBI = F検索 OrElse FncSQL_write_Exec(strSQL) Then
 
                                         strSQL = " ALTER TABLE STOKBI ADD ( DKINS   NUMBER(09,2) DEFAULT 0 " & _
                                                                                  " ) "
@@ -725,6 +738,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lblDKEI_COMP.Text = "Pass"
 
         Catch ex As Exception
@@ -770,6 +784,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
             lblUKEI_COMP.Text = "Pass"
 
         Catch ex As Exception
@@ -815,15 +830,19 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
+            If Not CheckSequence("KYATYUSEQ_999") Then
+                Throw New Exception("KYATYUSEQ_999")
+            End If
             lblKYATYU.Text = "Pass"
         Catch ex As Exception
             lblKYATYU.Text = "Working"
             lblKYATYU.Refresh()
 
-            ' The sequence is created only after the table, in the same run. Once KYATYU exists
-            ' the probe passes, and Fnc客注SEQ_Create is not called again.
-            If Fnc客注ファイル_Create() Then
-                If Fnc客注SEQ_Create() Then
+            ' The table and then the sequence are each created when missing. The probe passes
+            ' only when both exist.
+            If CheckTable("KYATYU") OrElse Fnc客注ファイル_Create() Then
+                If CheckSequence("KYATYUSEQ_999") OrElse Fnc客注SEQ_Create() Then
                     lblKYATYU.Text = "ＯＫ"
                     gobjCommDB.psbログ出力(gstrPGMID & " , 客注ファイル　新規作成OK")
                 Else
