@@ -29,6 +29,7 @@ Partial Public Class mFrmOracleTableUP
             End With
             ' drdMate is a shared field, so each probe replaces the reader left by the one before.
             drdMate = mcmdMate.ExecuteReader()
+            drdMate.Close()
             lblPOINTMF.Text = "Pass"
 
         Catch
@@ -173,6 +174,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader()
+            drdMate.Close()
             lblTOUCH_PANEL.Text = "Pass"
 
         Catch
@@ -249,10 +251,12 @@ Partial Public Class mFrmOracleTableUP
 
                 End If
             End If
+            drDR.Close()
 
         Catch
 
             lblTOUCH_PANEL.Text = "ＮＧ"
+            Fncタッチパネルメンテ_Drop_1 = False
             Exit Function
 
         End Try
@@ -340,6 +344,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader()
+            drdMate.Close()
             lblTOUCH_PANEL.Text = "Pass"
 
         Catch
@@ -410,10 +415,12 @@ Partial Public Class mFrmOracleTableUP
 
                 End If
             End If
+            drDR.Close()
 
         Catch
 
             lblTOUCH_PANEL.Text = "ＮＧ"
+            Fncタッチパネルメンテ_Drop_2 = False
             Exit Function
 
         End Try
@@ -535,6 +542,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader()
+            drdMate.Close()
             lblTOUCH_PANEL2.Text = "Pass"
 
         Catch
@@ -550,6 +558,10 @@ Partial Public Class mFrmOracleTableUP
                     Fncタッチパネルメンテ_追加_1 = False
                     Exit Function
                 End If
+            Else
+                lblTOUCH_PANEL2.Text = "ＮＧ"
+                Fncタッチパネルメンテ_追加_1 = False
+                Exit Function
             End If
 
         Finally
@@ -572,8 +584,8 @@ Partial Public Class mFrmOracleTableUP
 
         Fncタッチパネルメンテ_Drop_SFSCKEY = True
 
-        lblTOUCH_PANEL.Text = "Droping"
-        lblTOUCH_PANEL.Refresh()
+        lblTOUCH_PANEL2.Text = "Droping"
+        lblTOUCH_PANEL2.Refresh()
 
         'SQLの作成
         strSQL = " SELECT COUNT(*) AS CNT FROM user_tables WHERE table_name = 'SFSCKEY'"
@@ -598,10 +610,12 @@ Partial Public Class mFrmOracleTableUP
 
                 End If
             End If
+            drDR.Close()
 
         Catch
 
-            lblTOUCH_PANEL.Text = "ＮＧ"
+            lblTOUCH_PANEL2.Text = "ＮＧ"
+            Fncタッチパネルメンテ_Drop_SFSCKEY = False
             Exit Function
 
         End Try
@@ -682,6 +696,7 @@ Partial Public Class mFrmOracleTableUP
                 .Connection = mcnnMate
             End With
             drdMate = mcmdMate.ExecuteReader()
+            drdMate.Close()
             lblTOUCH_PANEL2.Text = "Pass"
 
         Catch
@@ -697,6 +712,10 @@ Partial Public Class mFrmOracleTableUP
                     Fncタッチパネルメンテ_追加_2 = False
                     Exit Function
                 End If
+            Else
+                lblTOUCH_PANEL2.Text = "ＮＧ"
+                Fncタッチパネルメンテ_追加_2 = False
+                Exit Function
             End If
 
         Finally
@@ -719,8 +738,8 @@ Partial Public Class mFrmOracleTableUP
 
         Fncタッチパネルメンテ_Drop_SPKEY = True
 
-        lblTOUCH_PANEL.Text = "Droping"
-        lblTOUCH_PANEL.Refresh()
+        lblTOUCH_PANEL2.Text = "Droping"
+        lblTOUCH_PANEL2.Refresh()
 
         'SQLの作成
         strSQL = " SELECT COUNT(*) AS CNT FROM user_tables WHERE table_name = 'SPKEY'"
@@ -745,10 +764,12 @@ Partial Public Class mFrmOracleTableUP
 
                 End If
             End If
+            drDR.Close()
 
         Catch
 
-            lblTOUCH_PANEL.Text = "ＮＧ"
+            lblTOUCH_PANEL2.Text = "ＮＧ"
+            Fncタッチパネルメンテ_Drop_SPKEY = False
             Exit Function
 
         End Try
@@ -829,6 +850,7 @@ Partial Public Class mFrmOracleTableUP
             ' No "Pass" is shown here; lblTOUCH_PANEL2 changes only when POSACTION has to be
             ' created.
             drdMate = mcmdMate.ExecuteReader()
+            drdMate.Close()
 
         Catch
 
@@ -946,6 +968,7 @@ Partial Public Class mFrmOracleTableUP
             ' P_ADVERT is only created when the probe fails, never dropped, so rows already in it
             ' are kept.
             drdMate = mcmdMate.ExecuteReader()
+            drdMate.Close()
 
         Catch
 
