@@ -36,6 +36,7 @@ Partial Public Class mFrmOracleTableUP
             End With
 
             drdMate = mcmdMate.ExecuteReader
+            drdMate.Close()
 
         Catch myException
             ' Refresh repaints the label at once. The creation below runs on the UI thread, so the
