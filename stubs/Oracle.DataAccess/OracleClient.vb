@@ -240,7 +240,9 @@ Namespace Oracle.DataAccess.Client
             Using cmd = NewInner(OracleSql.Translate(CommandText, AddressOf PrimaryKeyOnly)(0))
                 Using reader = cmd.ExecuteReader()
                     For i = 0 To reader.FieldCount - 1
-                        table.Columns.Add(reader.GetName(i).ToUpperInvariant(), reader.GetFieldType(i))
+                        ' Oracle lets a select name a column twice (A.CD, B.CD); the repeat gets a made-up name.
+                        Dim name = reader.GetName(i).ToUpperInvariant()
+                        table.Columns.Add(If(table.Columns.Contains(name), Nothing, name), reader.GetFieldType(i))
                     Next
                     Dim values(reader.FieldCount - 1) As Object
                     While reader.Read()
