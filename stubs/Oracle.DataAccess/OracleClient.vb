@@ -467,6 +467,10 @@ Namespace Oracle.DataAccess.Client
                 current.Append(t.Value)
             Next
             If current.ToString().Trim() <> "" Then result.Add("INSERT " & current.ToString())
+            ' Oracle refuses a multitable insert whose INTO clauses name more than 999 columns in all.
+            If result.Sum(Function(s) SplitTopLevel(Regex.Match(s, "\(([^)]*)\)").Groups(1).Value).Count) > 999 Then
+                Throw New InvalidOperationException("INSERT ALL with more than 999 target columns")
+            End If
             Return result
         End Function
 
