@@ -61,7 +61,7 @@ Public Class OperatorTests
         End Using
         Assert.Equal({"パスワードが違います。担当者入力できません"}, DialogScript.Messages)
         Assert.Equal(1L, glngIni担当者)
-        Assert.Equal("店長", form.CntHP.mcntHP_NAME(9))
+        Assert.Equal({"00001", "店長"}, form.CntHP.mcntHP_NAME.Skip(8))
         Assert.True(form.CntFP.mcntFPintF_FUNC(12))
         Assert.Equal("F12 実行", KeyText(form, 12))
     End Sub

@@ -31,6 +31,7 @@ Public Class UpgradeRunTests
         Assert.Equal(2D, Query("SELECT DATA_PRECISION FROM USER_TAB_COLUMNS WHERE TABLE_NAME = 'JYTZM' AND COLUMN_NAME = 'HKUBN'"))
         Assert.Equal(40D, Query("SELECT CHAR_COL_DECL_LENGTH FROM USER_TAB_COLUMNS WHERE TABLE_NAME = 'KMF' AND COLUMN_NAME = 'KANA'"))
         Assert.Equal(1D, Query("SELECT COUNT(*) FROM USER_TAB_COLUMNS WHERE TABLE_NAME = 'REGMF' AND COLUMN_NAME = 'PBAISUKIN'"))
+        Assert.Equal(195D, Query("SELECT COUNT(*) FROM POSACTION"))
 
         RunWithAnswer(form, "Yes")
         AssertNoFailure(form)
@@ -114,6 +115,14 @@ Public Class StepRuleTests
         Query("DROP TABLE EIGYO")
         Assert.False(CallForm(form, "Fnc営業日_営業時間"))
         Assert.Equal("ＮＧ", LabelText(form, "lblEigyou_Time"))
+    End Sub
+
+    <Fact>
+    Public Sub AStepThatStoppedPartWay_AddsWhatIsStillMissing()
+        Query("ALTER TABLE URTZM ADD (BAIHENFLAG NUMBER(1,0) DEFAULT 0)")
+        Assert.True(CallForm(form, "Fnc売上明細_売変フラグ"))
+        Assert.Equal("ＯＫ", LabelText(form, "lbl売上明細売変フラグ"))
+        Assert.True(form.Check("URPRM", "BAIHENFLAG"))
     End Sub
 
     <Fact>
